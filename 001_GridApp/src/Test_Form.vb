@@ -1,0 +1,42 @@
+Public Class Form1
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Jobs and Countries load before Employees, so each employee's title and country value
+        ' already has a drop-down entry when rows bind.
+        Me.JobsTableAdapter.Fill(Me.MyEmployeesDataSet.Jobs)
+        Me.CountriesTableAdapter.Fill(Me.MyEmployeesDataSet.Countries)
+        Me.EmployeesTableAdapter.Fill(Me.MyEmployeesDataSet.Employees)
+
+    End Sub
+
+    Private Sub DataGridView1_ColumnHeaderMouseClick(
+    ByVal sender As Object,
+    ByVal e As DataGridViewCellMouseEventArgs) _
+    Handles DataGridView1.ColumnHeaderMouseClick
+
+        ' Check the column clicked to determine if it is the one
+        ' that needs to be sorted programmatically.
+        If e.ColumnIndex = 2 Then 'Position column
+            ' Index 2 is the title column, the third added to the grid. Its sort mode is
+            ' Programmatic, so the grid never sorts it by itself.
+            EmployeesTableAdapter.SortByPosition(MyEmployeesDataSet.Employees)
+        End If
+
+    End Sub
+End Class
+
+Public Class TitleComparer
+    Implements IComparer
+
+    'Title's not last's name are compared
+
+    Function Compare(ByVal x As Object, ByVal y As Object) As Integer _
+     Implements IComparer.Compare
+
+        MessageBox.Show(x.ToString)
+        ' The values' text is compared culture-sensitively, so "10" orders before "9".
+        Return String.Compare(x.ToString(), y.ToString())
+
+    End Function
+
+End Class

@@ -1,0 +1,76 @@
+/*
+ * Supplies the generic construct, copy, assign and compare operations that every typed wrapper
+ * reaches through a pointer cast, since all of them keep one GCHandle integer at offset 0. Copying
+ * (db) allocates a fresh handle to the source's target, so the two wrappers are freed
+ * independently. Assigning (dc) only changes the target of the handle the destination already
+ * owns, so the destination must have been constructed first.
+ */
+using System;
+using System.Runtime.InteropServices;
+
+unsafe partial class Module {
+    // ++++ CMObject member operation
+    [System.Runtime.CompilerServices.SpecialName]
+    public static unsafe CMObject* cc(CMObject* i) {
+        GCHandle h;
+        h = GCHandle.Alloc(null);
+        IntPtr p = (IntPtr)h;
+        *(int*)i = p.ToInt32();
+        return i;
+    }
+    [System.Runtime.CompilerServices.SpecialName]
+    public static unsafe CMObject* cc(CMObject* i, CMObject* o) {
+        db((h*)i, (h*)o);
+        return i;
+    }
+    public static CMObject* cr(CMObject* i, CMObject* r) {
+        dc((h*)i, (h*)r);
+        return i;
+    }
+    /// <summary>
+    /// Equals runs on i's target, so i must not wrap null; what counts as equal is whatever the
+    /// target type's Equals defines.
+    /// </summary>
+    [System.Runtime.CompilerServices.SpecialName]
+    public static int cs(CMObject* i, CMObject* r) {
+        IntPtr q;
+        q = new IntPtr(*(int*)r);
+        GCHandle g = (GCHandle)q;
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return h.Target.Equals(g.Target) ? 1 : 0;
+    }
+    /// <summary>
+    /// Returns 1 when the handle targets null, such as after default construction, and 0 otherwise.
+    /// </summary>
+    public static int cv(CMObject* i) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return h.Target == null ? 1 : 0;
+    }
+    [System.Runtime.CompilerServices.SpecialName]
+    public static h* db(h* i, h* r) {
+        IntPtr q;
+        q = new IntPtr(*(int*)r);
+        GCHandle s = (GCHandle)q;
+        GCHandle n;
+        n = GCHandle.Alloc(s.Target);
+        IntPtr p = (IntPtr)n;
+        *(int*)i = p.ToInt32();
+        return i;
+    }
+    public static h* dc(h* i, h* r) {
+        IntPtr q;
+        q = new IntPtr(*(int*)r);
+        GCHandle s = (GCHandle)q;
+        System.Object o = s.Target;
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle n = (GCHandle)p;
+        n.Target = o;
+        return i;
+    }
+    // ~~~~ CMObject member operation
+}

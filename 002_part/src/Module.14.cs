@@ -1,0 +1,156 @@
+/*
+ * Gives native code a Regex held behind a single GCHandle integer and runs matching, splitting and
+ * group listing on it. Constructors wrap an existing Regex, build one from a null-terminated wide
+ * string through NewRegex or fq, or copy another wrapper's handle; es frees the handle. Each
+ * operation rebuilds the handle from the stored integer, casts the target to Regex, and turns
+ * char* input into a string with new string, which reads up to the first null character. Split and
+ * group results go through gl or gm into the vector the caller supplies, and that same vector
+ * pointer is returned.
+ */
+using System;
+using System.Runtime.InteropServices;
+using System.Text.RegularExpressions;
+
+unsafe partial class Module {
+    // ++++ CMRegex
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CMRegex* eo(CMRegex* i) {
+        cc((CMObject*)i);
+        return i;
+    }
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CMRegex* eo(CMRegex* i, CMRegex* o) {
+        cc((CMObject*)i, (CMObject*)o);
+        return i;
+    }
+    public static CMRegex* ep(CMRegex* i, CMRegex* o) {
+        cr((CMObject*)i, (CMObject*)o);
+        return i;
+    }
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CMRegex* eo(CMRegex* i, Regex o) {
+        GCHandle h;
+        h = GCHandle.Alloc(o);
+        IntPtr p = (IntPtr)h;
+        *(int*)i = p.ToInt32();
+        return i;
+    }
+    public static Regex eq(CMRegex* i) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return (Regex)h.Target;
+    }
+    public static Regex er(CMRegex* i) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return (Regex)h.Target;
+    }
+    public static CMRegex* ep(CMRegex* i, Regex o) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        h.Target = o;
+        return i;
+    }
+    public static void es(CMRegex* i) {
+        GCHandle h;
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        h = (GCHandle)p;
+        h.Free();
+        *(int*)i = 0;
+    }
+    /// <summary>
+    /// The Regex comes from NewRegex(s) and gets its own new handle, which es must free once.
+    /// </summary>
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CMRegex* eo(CMRegex* i, char* s) {
+        GCHandle h;
+        h = GCHandle.Alloc((object)NewRegex(s));
+        IntPtr p = (IntPtr)h;
+        *(int*)i = p.ToInt32();
+        return i;
+    }
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CMRegex * fr(CMRegex* i, char* s, int opt) {
+        GCHandle h;
+        h = GCHandle.Alloc((object)fq(s, opt));
+        IntPtr p = (IntPtr)h;
+        *(int*)i = p.ToInt32();
+        return i;
+    }
+    /// <summary>
+    /// The bool crosses to native code as a single byte (U1), not as a 4-byte value.
+    /// </summary>
+    [return: MarshalAs(UnmanagedType.U1)]
+    public static bool fu(CMRegex* i, char* input) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return ((Regex)h.Target).IsMatch(new string(input));
+    }
+    [return: MarshalAs(UnmanagedType.U1)]
+    public static bool fu(CMRegex* i, char* input, int beg) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        return ((Regex)h.Target).IsMatch(new string(input), beg);
+    }
+    /// <summary>
+    /// Static form with no wrapper: the pattern text is handed to Regex.IsMatch on every call.
+    /// </summary>
+    [return: MarshalAs(UnmanagedType.U1)]
+    public static bool fu(char* input, char* pattern) {
+        return Regex.IsMatch(new string(input), new string(pattern));
+    }
+    public static std.k* fw(CMRegex* i, std.k* m, char* input) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        gl(m, ((Regex)h.Target).Split(new string(input)));
+		return m;
+    }
+    /// <summary>
+    /// n caps the number of pieces, and the last piece keeps the unsplit rest. Splitting "a,b,c" on
+    /// "," with n = 2 gives "a" and "b,c", and n = 1 returns the whole input.
+    /// </summary>
+    public static std.k* fw(CMRegex* i, std.k* m, char* input, int n) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+        gl(m, ((Regex)h.Target).Split(new string(input), n));
+		return m;
+    }
+    public static std.k* fw(std.k* i, char* input, char* pattern) {
+		gl(i, Regex.Split(new string(input), new string(pattern)));
+        return i;
+    }
+    /// <summary>
+    /// opt is cast straight to RegexOptions, so callers pass that enum's flag values, combined with
+    /// bitwise OR.
+    /// </summary>
+    public static std.k* fx(std.k* i, char* input, char* pattern, int opt) {
+		gl(i, Regex.Split(new string(input), new string(pattern), (RegexOptions)opt));
+        return i;
+    }
+    public static std.k* gc(CMRegex* i, std.k* m) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+		gl(m, ((Regex)h.Target).GetGroupNames());
+        return m;
+    }
+    /// <summary>
+    /// The numbers always include 0, the whole match, ahead of any capturing groups.
+    /// </summary>
+    public static std.l* gd(CMRegex* i, std.l* m) {
+        IntPtr p;
+        p = new IntPtr(*(int*)i);
+        GCHandle h = (GCHandle)p;
+		gm(m, ((Regex)h.Target).GetGroupNumbers());
+        return m;
+    }
+    // ~~~~ CMRegex
+}

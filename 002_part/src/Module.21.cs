@@ -1,0 +1,19 @@
+unsafe partial class Module {
+    /// <summary>
+    /// Returns i unchanged; nothing is copied from m.
+    /// </summary>
+    public static CRegexWrapInit* di(CRegexWrapInit* i, CRegexWrapInit* m) {
+        return i;
+    }
+    /// <summary>
+    /// Construction runs __crt_dll_initialize, and eu runs the matching __crt_dll_terminate.
+    /// </summary>
+    [System.Runtime.CompilerServices.SpecialName]
+    public static CRegexWrapInit* et(CRegexWrapInit* i) {
+        __crt_dll_initialize();
+        return i;
+    }
+    public static void eu(CRegexWrapInit* i) {
+        __crt_dll_terminate();
+    }
+}
