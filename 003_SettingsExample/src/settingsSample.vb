@@ -25,6 +25,10 @@ Partial Public Class settingsSample
             currentSettings = Settings.Load
             ' Restore the form's bounds, background color and window state
             With currentSettings
+                ' The saved bounds are already placed and scaled, so the form must neither
+                ' place them by default nor scale them again when it loads.
+                Me.StartPosition = FormStartPosition.Manual
+                Me.AutoScale = False
                 Me.Bounds = .LastWindowBounds
                 ' BackgroundColor is never empty here, because its getter falls back to the
                 ' Control colour.
