@@ -1,3 +1,5 @@
+Namespace MyEmployeesDataSetTableAdapters
+
 <Global.System.ComponentModel.DataObjectAttribute(true),  _
  Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
  Global.System.ComponentModel.ToolboxItem(true)>  _
@@ -323,3 +325,5 @@ Public Class CountriesTableAdapter
         Return Me.Adapter.Update(New Global.System.Data.DataRow() {dataRow})
     End Function
 End Class
+
+End Namespace

@@ -1,3 +1,5 @@
+Namespace MyEmployeesDataSetTableAdapters
+
 <System.ComponentModel.DesignerCategoryAttribute("code"), System.ComponentModel.ToolboxItem(True), System.ComponentModel.DataObjectAttribute(True)> _
 Public Class EmployeesTableAdapter
     Inherits System.ComponentModel.Component
@@ -433,3 +435,5 @@ Public Class EmployeesTableAdapter
         Return Me.Adapter.Update(New System.Data.DataRow() {dataRow})
     End Function
 End Class
+
+End Namespace

@@ -1,6 +1,8 @@
 Option Strict Off
 Option Explicit On
 
+Namespace MyEmployeesDataSetTableAdapters
+
 ''' <summary>
 ''' Wraps one OLE DB connection and a set of lazily built commands for the Jobs table. It writes
 ''' in two ways. Direct statements keyed by JobID run and close at once. A data adapter pushes
@@ -476,3 +478,5 @@ Public Class JobsTableAdapter
         Return Me.Adapter.Update(New System.Data.DataRow() {dataRow})
     End Function
 End Class
+
+End Namespace

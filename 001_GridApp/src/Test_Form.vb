@@ -1,6 +1,10 @@
 Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The combo columns show and take the looked-up text (LookupComboBoxCell).
+        For Each column As DataGridViewComboBoxColumn In New DataGridViewComboBoxColumn() {DataGridViewComboBoxColumn1, DataGridViewComboBoxColumn3}
+            column.CellTemplate = New LookupComboBoxCell() With {.DataSource = column.DataSource, .DisplayMember = column.DisplayMember, .ValueMember = column.ValueMember}
+        Next
         ' Jobs and Countries load before Employees, so each employee's title and country value
         ' already has a drop-down entry when rows bind.
         Me.JobsTableAdapter.Fill(Me.MyEmployeesDataSet.Jobs)
