@@ -172,5 +172,73 @@ unsafe partial class Module {
         uint n = (uint)(((byte*)_Last - (byte*)_First >> 2) * 4);
         return (int*)((byte*)memmove(_Dest, _First, n) + n);
     }
+    public static unsafe void gl(std.k* i, string[] a) {
+        // Empties the vector as gg does, then gives it new storage holding one CString per
+        // string: each slot is constructed on the default string manager and assigned the
+        // string's characters, as CString's own constructor from text does.
+        gg(i);
+        int first = (int)@new((uint)(a.Length * 4));
+        ATL.g* slot = (ATL.g*)first;
+        foreach (string s in a) {
+            ib((ATL.j*)slot, AfxGetStringManager());
+            fixed (char* c = s) {
+                ia(slot, c);
+            }
+            slot = (ATL.g*)((byte*)slot + 4);
+        }
+        *(int*)((byte*)i + 4) = first;
+        *(int*)((byte*)i + 8) = (int)slot;
+        *(int*)((byte*)i + 12) = (int)slot;
+    }
+    public static unsafe void gm(std.l* i, int[] a) {
+        // Empties the vector as gh does, then copies the ints into new storage of the same size.
+        gh(i);
+        int first = (int)@new((uint)(a.Length * 4));
+        int* last;
+        fixed (int* s = a) {
+            last = hz(s, s + a.Length, (int*)first, (std.q*)i, default(std._Scalar_ptr_iterator_tag));
+        }
+        *(int*)((byte*)i + 4) = first;
+        *(int*)((byte*)i + 8) = (int)last;
+        *(int*)((byte*)i + 12) = (int)last;
+    }
+    public static unsafe void hq(ATL.g* _Ptr, uint _Count, ATL.g* _Val, std.p* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        // Copy-constructs *_Val into each of the _Count slots through ik; a _Count of 0
+        // constructs nothing.
+        for (uint n = _Count; n > 0u; --n) {
+            ik(_Ptr, _Val);
+            _Ptr = (ATL.g*)((byte*)_Ptr + 4);
+        }
+    }
+    public static unsafe ATL.g* hu(std.k.const_iterator _First, std.k.const_iterator _Last, ATL.g* _Dest, std.p* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        // An iterator holds only its element pointer, so the range is copied as hy copies a
+        // pointer range.
+        return hy((ATL.g*)*(int*)&_First, (ATL.g*)*(int*)&_Last, _Dest, _Al, tag);
+    }
+    public static unsafe ATL.g* hv(std.k.iterator _First, std.k.iterator _Last, ATL.g* _Dest, std.p* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        return hu(*(std.k.const_iterator*)&_First, *(std.k.const_iterator*)&_Last, _Dest, _Al, tag);
+    }
+    public static unsafe int* hw(std.l.const_iterator _First, std.l.const_iterator _Last, int* _Dest, std.q* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        // The non-scalar tag copies element by element; the result is the slot after the last
+        // copy.
+        for (int p = *(int*)&_First; p != *(int*)&_Last; p += 4) {
+            *_Dest = *(int*)p;
+            ++_Dest;
+        }
+        return _Dest;
+    }
+    public static unsafe int* hx(std.l.iterator _First, std.l.iterator _Last, int* _Dest, std.q* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        return hw(*(std.l.const_iterator*)&_First, *(std.l.const_iterator*)&_Last, _Dest, _Al, tag);
+    }
+    public static unsafe ATL.g* hy(ATL.g* _First, ATL.g* _Last, ATL.g* _Dest, std.p* _Al, std._Nonscalar_ptr_iterator_tag tag) {
+        // Copy-constructs each CString of [_First, _Last) through ik into the slots from _Dest
+        // on, and returns the slot after the last copy.
+        while (_First != _Last) {
+            ik(_Dest, _First);
+            _First = (ATL.g*)((byte*)_First + 4);
+            _Dest = (ATL.g*)((byte*)_Dest + 4);
+        }
+        return _Dest;
+    }
     // ~~~~ std::vector helpers
 }

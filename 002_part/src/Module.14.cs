@@ -152,5 +152,11 @@ unsafe partial class Module {
 		gm(m, ((Regex)h.Target).GetGroupNumbers());
         return m;
     }
+    public static Regex NewRegex(char* s) {
+        return new Regex(new string(s));
+    }
+    public static Regex fq(char* s, int opt) {
+        return new Regex(new string(s), (RegexOptions)opt);
+    }
     // ~~~~ CMRegex
 }
