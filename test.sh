@@ -7,4 +7,5 @@ runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tool
 mono "$runner" --noresult \
   001_GridApp/tests/bin/Debug/GridApp.Tests.dll \
   002_part/tests/bin/Debug/Part.Tests.dll \
-  003_SettingsExample/tests/bin/Debug/SettingsExample.Tests.dll
+  003_SettingsExample/tests/bin/Debug/SettingsExample.Tests.dll \
+  004_AxVB6ControlTest/tests/bin/Debug/AxVB6ControlTest.Tests.dll
