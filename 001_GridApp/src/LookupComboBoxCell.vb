@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A combo box cell that shows the DisplayMember text of its value and turns a picked text back
 ''' into the ValueMember value, looking both up in the cell's DataSource. Mono's own combo cell
-''' shows the raw value and cannot commit a picked entry.
+''' shows the raw value, cannot commit a picked entry, and starts its drop-down on the first entry.
 ''' </summary>
 Public Class LookupComboBoxCell
     Inherits DataGridViewComboBoxCell
@@ -28,6 +28,13 @@ Public Class LookupComboBoxCell
         End If
         Return text
     End Function
+
+    Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' The drop-down starts on the entry that the cell shows, not on the first one.
+        Dim editor As ComboBox = CType(Me.DataGridView.EditingControl, ComboBox)
+        editor.SelectedIndex = editor.FindStringExact(CStr(initialFormattedValue))
+    End Sub
 
     Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
         Dim value As Object = Lookup(formattedValue, Me.DisplayMember, Me.ValueMember)

@@ -72,6 +72,20 @@ Public Class Form1Tests
     End Sub
 
     <Test>
+    Public Sub TitleComboStartsOnTheShownJobAndCommitsThePickedOne()
+        Using form As New Form1()
+            form.Show()
+            form.DataGridView1.CurrentCell = form.DataGridView1.Rows(1).Cells("title")
+            form.DataGridView1.BeginEdit(True)
+            Dim editor As ComboBox = CType(form.DataGridView1.EditingControl, ComboBox)
+            Assert.AreEqual("Engineer", editor.Text)
+            editor.SelectedIndex = editor.FindStringExact("Manager")
+            form.DataGridView1.EndEdit()
+            Assert.AreEqual(4, form.MyEmployeesDataSet.Employees.Rows(1)("title"))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub TitleComparerShowsTheFirstValueThenComparesText()
         Dim shown As New List(Of String)
         Dim closer As New Timer() With {.Interval = 50}
