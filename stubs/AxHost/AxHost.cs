@@ -1,7 +1,7 @@
 /*
  * Stand-in for System.Windows.Forms.AxHost, whose ActiveX hosting Mono does not implement. It is
  * a plain control that, when its handle is made, creates the control object from the CLSID (the
- * class that carries that GUID, looked up in the wrapper's assembly and the ones it references),
+ * class that carries that GUID, looked up in the assemblies that the wrapper's assembly references),
  * then calls AttachInterfaces and CreateSink; DetachSink runs when the handle goes.
  * ConnectionPointCookie connects a sink through the source's IConnectionPointContainer.
  */
