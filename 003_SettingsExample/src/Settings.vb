@@ -166,10 +166,13 @@ Public Class Settings
     Public Overloads Shared Sub Persist(ByVal currentSettings As Settings, ByVal outputStream As  _
     Stream)
         Dim xmlSerial As New XmlSerializer(GetType(Settings))
-        xmlSerial.Serialize(outputStream, currentSettings)
-        ' Closing here means a stream passed in by a caller cannot be written to again after
-        ' this call.
-        outputStream.Close()
+        Try
+            xmlSerial.Serialize(outputStream, currentSettings)
+        Finally
+            ' Closing here means a stream passed in by a caller cannot be written to again after
+            ' this call.
+            outputStream.Close()
+        End Try
     End Sub
 
     Public Overloads Sub PersistMe()
@@ -201,8 +204,11 @@ Public Class Settings
         Dim xmlSerial As New XmlSerializer(GetType(Settings))
         ' XmlSerializer calls the parameterless constructor and then the property setters, so
         ' the field initialisers supply the defaults for any element missing from the XML.
-        loadedSettings = CType(xmlSerial.Deserialize(inputStream), Settings)
-        inputStream.Close()
+        Try
+            loadedSettings = CType(xmlSerial.Deserialize(inputStream), Settings)
+        Finally
+            inputStream.Close()
+        End Try
         Return loadedSettings
     End Function
 
@@ -272,6 +278,8 @@ Public Class Settings
         Set(ByVal Value As StringCollection)
             If Value Is Nothing Then
                 m_RecentFiles = New StringCollection()
+            Else
+                m_RecentFiles = Value
             End If
         End Set
     End Property

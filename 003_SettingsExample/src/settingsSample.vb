@@ -11,15 +11,15 @@ Partial Public Class settingsSample
     ''' Runs the main form, which restores its bounds, background colour, window state and
     ''' recent file menu from Settings in the constructor, and writes them back when the form
     ''' closes. The currentSettings field is the single Settings instance every handler shares.
-    ''' LoadSettings always assigns it, falling back to a new Settings on any failure, so the
+    ''' LoadSettings always assigns it, falling back to a new Settings when loading fails, so the
     ''' menus can use it. Opening a file, from the dialog or the recent menu, goes through
     ''' ReadInFile, which moves the path to the top of RecentFiles and rebuilds the menu.
     ''' </summary>
     Private currentSettings As Settings
 
     Public Sub LoadSettings()
-        ' Any failure, including a first run with no settings file, leaves a default Settings
-        ' and skips restoring the form.
+        ' A failure to load, including a first run with no settings file, leaves a default
+        ' Settings; a failure to restore keeps the loaded one. Either skips the rest of the restore.
         Try
             ' Load the settings
             currentSettings = Settings.Load
@@ -40,7 +40,7 @@ Partial Public Class settingsSample
 
         Catch ex As Exception
             ' Fail silently... if settings file is missing, we will recreate it on app close.
-            currentSettings = New Settings()
+            If currentSettings Is Nothing Then currentSettings = New Settings()
         End Try
     End Sub
 

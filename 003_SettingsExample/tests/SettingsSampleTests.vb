@@ -92,8 +92,9 @@ Public Class SettingsTests
         saved.LastWindowBounds = New Rectangle(5, 6, 700, 500)
         saved.LastWindowState = FormWindowState.Maximized
         saved.BackgroundColor = "Red"
-        saved.RecentFiles.Add("/tmp/a.txt")
-        saved.RecentFiles.Add("/tmp/b.txt")
+        Dim recent As New Specialized.StringCollection()
+        recent.AddRange(New String() {"/tmp/a.txt", "/tmp/b.txt"})
+        saved.RecentFiles = recent
         Dim buffer As New MemoryStream()
         saved.PersistMe(buffer)
 
@@ -113,10 +114,16 @@ Public Class SettingsTests
     End Sub
 
     <Test>
-    Public Sub LoadWithoutASettingsFileReportsApplicationException()
+    Public Sub LoadWithoutUsableSettingsReportsApplicationExceptionAndLeavesTheFileFree()
         Dim emptyFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", emptyFolder)
         Dim ex = Assert.Throws(Of ApplicationException)(Sub() Settings.Load())
         Assert.AreEqual("Could not load Settings", ex.Message)
+
+        ' An empty settings file, as a first run leaves when its folder exists.
+        Settings.GetFileStreamForWriting().Close()
+        Assert.Throws(Of ApplicationException)(Sub() Settings.Load())
+        Assert.DoesNotThrow(Sub() Settings.Persist(New Settings()))
+        Directory.Delete(emptyFolder, True)
     End Sub
 End Class
