@@ -26,11 +26,17 @@ namespace VB6ControlTest
 
 	internal sealed partial class __UserControl1_EventProvider
 	{
+		~__UserControl1_EventProvider()
+		{
+			ReleaseConnectionPoint();
+		}
+
 		/// <summary>
-		/// Unadvises every sink helper's cookie from the connection point and lets the connection
-		/// point go. Before Init has run the provider holds neither, and there is nothing to do.
+		/// The finalization logic, which Dispose runs early: unadvises every sink helper's cookie
+		/// from the connection point and lets the connection point go. Before Init has run the
+		/// provider holds neither, and there is nothing to do.
 		/// </summary>
-		public void Finalize()
+		private void ReleaseConnectionPoint()
 		{
 			if (m_ConnectionPoint == null)
 				return;

@@ -52,7 +52,7 @@ namespace VB6ControlTest
 		{
 			// Runs the finalization logic right away; suppressing it afterwards stops the
 			// collector from running it a second time.
-			this.Finalize();
+			this.ReleaseConnectionPoint();
 			GC.SuppressFinalize(this);
 		}
 	}
