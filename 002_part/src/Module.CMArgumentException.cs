@@ -19,11 +19,11 @@ unsafe partial class Module {
     }
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMArgumentException* cm(CMArgumentException* i, CMArgumentException* r) {
-        db((h*)i, (h*)r);
+        db((gcroot*)i, (gcroot*)r);
         return i;
     }
     public static CMArgumentException* cn(CMArgumentException* i, CMArgumentException* r) {
-        dc((h*)i, (h*)r);
+        dc((gcroot*)i, (gcroot*)r);
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]

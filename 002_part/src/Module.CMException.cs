@@ -21,11 +21,11 @@ unsafe partial class Module {
     }
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMException* ch(CMException* i, CMException* r) {
-        db((h*)i, (h*)r);
+        db((gcroot*)i, (gcroot*)r);
         return i;
     }
     public static CMException* ci(CMException* i, CMException* r) {
-        dc((h*)i, (h*)r);
+        dc((gcroot*)i, (gcroot*)r);
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]

@@ -20,11 +20,11 @@ unsafe partial class Module {
     }
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMObject* cc(CMObject* i, CMObject* o) {
-        db((h*)i, (h*)o);
+        db((gcroot*)i, (gcroot*)o);
         return i;
     }
     public static CMObject* cr(CMObject* i, CMObject* r) {
-        dc((h*)i, (h*)r);
+        dc((gcroot*)i, (gcroot*)r);
         return i;
     }
     /// <summary>
@@ -51,7 +51,7 @@ unsafe partial class Module {
         return h.Target == null ? 1 : 0;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static h* db(h* i, h* r) {
+    public static gcroot* db(gcroot* i, gcroot* r) {
         IntPtr q;
         q = new IntPtr(*(int*)r);
         GCHandle s = (GCHandle)q;
@@ -61,7 +61,7 @@ unsafe partial class Module {
         *(int*)i = p.ToInt32();
         return i;
     }
-    public static h* dc(h* i, h* r) {
+    public static gcroot* dc(gcroot* i, gcroot* r) {
         IntPtr q;
         q = new IntPtr(*(int*)r);
         GCHandle s = (GCHandle)q;

@@ -105,7 +105,7 @@ unsafe partial class Module {
     public static bool fu(char* input, char* pattern) {
         return Regex.IsMatch(new string(input), new string(pattern));
     }
-    public static std.k* fw(CMRegex* i, std.k* m, char* input) {
+    public static std.vector<ATL.CStringT>* fw(CMRegex* i, std.vector<ATL.CStringT>* m, char* input) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
@@ -116,14 +116,14 @@ unsafe partial class Module {
     /// n caps the number of pieces, and the last piece keeps the unsplit rest. Splitting "a,b,c" on
     /// "," with n = 2 gives "a" and "b,c", and n = 1 returns the whole input.
     /// </summary>
-    public static std.k* fw(CMRegex* i, std.k* m, char* input, int n) {
+    public static std.vector<ATL.CStringT>* fw(CMRegex* i, std.vector<ATL.CStringT>* m, char* input, int n) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         gl(m, ((Regex)h.Target).Split(new string(input), n));
 		return m;
     }
-    public static std.k* fw(std.k* i, char* input, char* pattern) {
+    public static std.vector<ATL.CStringT>* fw(std.vector<ATL.CStringT>* i, char* input, char* pattern) {
 		gl(i, Regex.Split(new string(input), new string(pattern)));
         return i;
     }
@@ -131,11 +131,11 @@ unsafe partial class Module {
     /// opt is cast straight to RegexOptions, so callers pass that enum's flag values, combined with
     /// bitwise OR.
     /// </summary>
-    public static std.k* fx(std.k* i, char* input, char* pattern, int opt) {
+    public static std.vector<ATL.CStringT>* fx(std.vector<ATL.CStringT>* i, char* input, char* pattern, int opt) {
 		gl(i, Regex.Split(new string(input), new string(pattern), (RegexOptions)opt));
         return i;
     }
-    public static std.k* gc(CMRegex* i, std.k* m) {
+    public static std.vector<ATL.CStringT>* gc(CMRegex* i, std.vector<ATL.CStringT>* m) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
@@ -145,7 +145,7 @@ unsafe partial class Module {
     /// <summary>
     /// The numbers always include 0, the whole match, ahead of any capturing groups.
     /// </summary>
-    public static std.l* gd(CMRegex* i, std.l* m) {
+    public static std.vector<int>* gd(CMRegex* i, std.vector<int>* m) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;

@@ -12,7 +12,7 @@ using System.Security;
 partial class Module {
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.g* ia(ATL.g* p0, char* p1);
+    public static unsafe extern ATL.CStringT* ia(ATL.CStringT* p0, char* p1);
 
     /// <summary>
     /// SpecialName marks this entry, like the others that carry it, as a special member, so tools
@@ -21,12 +21,12 @@ partial class Module {
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.j* ib(ATL.j* p0, ATL.IAtlStringMgr* p1);
+    public static unsafe extern ATL.CSimpleStringT* ib(ATL.CSimpleStringT* p0, ATL.IAtlStringMgr* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern std.f* ic(std.f* p0, std.f* p1);
+    public static unsafe extern std.basic_string* ic(std.basic_string* p0, std.basic_string* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
@@ -35,7 +35,7 @@ partial class Module {
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern void ij(ATL.g* p0);
+    public static unsafe extern void ij(ATL.CStringT* p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
@@ -48,11 +48,11 @@ partial class Module {
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern void ig(std.f* p0);
+    public static unsafe extern void ig(std.basic_string* p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern sbyte* ih(std.f* p0);
+    public static unsafe extern sbyte* ih(std.basic_string* p0);
 
     /// <summary>
     /// delete frees a block given its start address; gg and gh call it only when a vector's
@@ -83,19 +83,19 @@ partial class Module {
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.g* ia(ATL.g* p0, ATL.g* p1);
+    public static unsafe extern ATL.CStringT* ia(ATL.CStringT* p0, ATL.CStringT* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.g* ik(ATL.g* p0, ATL.g* p1);
+    public static unsafe extern ATL.CStringT* ik(ATL.CStringT* p0, ATL.CStringT* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern std.f* ic(std.f* p0, sbyte* p1);
+    public static unsafe extern std.basic_string* ic(std.basic_string* p0, sbyte* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern char* il(ATL.j* p0);
+    public static unsafe extern char* il(ATL.CSimpleStringT* p0);
 }

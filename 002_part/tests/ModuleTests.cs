@@ -129,17 +129,17 @@ public unsafe class VectorHelperTests {
         int* vector = stackalloc int[4];
         vector[1] = 0x1000;
         vector[2] = 0x100C;
-        Assert.AreEqual(3u, Module.gt((std.k*)vector));
-        Assert.AreEqual(3u, Module.gx((std.l*)vector));
+        Assert.AreEqual(3u, Module.gt((std.vector<ATL.CStringT>*)vector));
+        Assert.AreEqual(3u, Module.gx((std.vector<int>*)vector));
         vector[1] = 0;
-        Assert.AreEqual(0u, Module.gt((std.k*)vector));
+        Assert.AreEqual(0u, Module.gt((std.vector<ATL.CStringT>*)vector));
     }
 
     [Test]
     public void IntFillWritesEverySlotAndReturnsTheNextOne() {
         int* slots = stackalloc int[4];
         int value = 7;
-        Assert.AreEqual((long)(slots + 3), (long)Module.gz((std.l*)slots, slots, 3, &value));
+        Assert.AreEqual((long)(slots + 3), (long)Module.gz((std.vector<int>*)slots, slots, 3, &value));
         Assert.AreEqual(new[] { 7, 7, 7, 0 }, new[] { slots[0], slots[1], slots[2], slots[3] });
     }
 
@@ -148,8 +148,8 @@ public unsafe class VectorHelperTests {
         int* strings = stackalloc int[4];
         int* numbers = stackalloc int[4];
         strings[3] = numbers[3] = 0x2000;
-        Module.gg((std.k*)strings);
-        Module.gh((std.l*)numbers);
+        Module.gg((std.vector<ATL.CStringT>*)strings);
+        Module.gh((std.vector<int>*)numbers);
         Assert.AreEqual(new[] { 0, 0, 0 }, new[] { strings[1], strings[2], strings[3] });
         Assert.AreEqual(new[] { 0, 0, 0 }, new[] { numbers[1], numbers[2], numbers[3] });
     }
