@@ -15,11 +15,11 @@ unsafe class Example {
 
         CMRegex* regex = stackalloc CMRegex[1];
         fixed (char* p = pattern) {
-            Module.eo(regex, p);
+            Module.Construct(regex, p);
         }
         foreach (string input in inputs) {
             fixed (char* s = input) {
-                Console.WriteLine("\"{0}\" matches /{1}/: {2}", input, pattern, Module.fu(regex, s));
+                Console.WriteLine("\"{0}\" matches /{1}/: {2}", input, pattern, Module.IsMatch(regex, s));
             }
         }
 
@@ -27,35 +27,35 @@ unsafe class Example {
         CMGroupCollection* groups = stackalloc CMGroupCollection[1];
         CMGroup* group = stackalloc CMGroup[1];
         CMCaptureCollection* captures = stackalloc CMCaptureCollection[1];
-        Module.ee(match, Module.er(regex).Match(inputs[0]));
-        Module.dz(groups, Module.eg(match).Groups);
-        Console.WriteLine("first match in \"{0}\": {1} groups", inputs[0], Module.fe(groups));
-        for (int n = 0; n < Module.fe(groups); n++) {
-            Module.fh(groups, group, n);
-            Module.dp(captures, Module.dw(group).Captures);
+        Module.Construct(match, Module.Target(regex).Match(inputs[0]));
+        Module.Construct(groups, Module.Get(match).Groups);
+        Console.WriteLine("first match in \"{0}\": {1} groups", inputs[0], Module.Count(groups));
+        for (int n = 0; n < Module.Count(groups); n++) {
+            Module.Item(groups, group, n);
+            Module.Construct(captures, Module.Get(group).Captures);
             Console.WriteLine("  group {0}: success {1}, index {2}, length {3}, {4} capture(s)",
-                n, Module.fc(group), Module.ev((CMCapture*)group), Module.ew((CMCapture*)group), Module.ey(captures));
-            Module.dt(captures);
-            Module.dy(group);
+                n, Module.Success(group), Module.Index((CMCapture*)group), Module.Length((CMCapture*)group), Module.Count(captures));
+            Module.Destroy(captures);
+            Module.Destroy(group);
         }
-        foreach (string name in Module.er(regex).GetGroupNames()) {
+        foreach (string name in Module.Target(regex).GetGroupNames()) {
             fixed (char* c = name) {
-                Module.fh(groups, group, c);
+                Module.Item(groups, group, c);
             }
-            Console.WriteLine("  group \"{0}\": \"{1}\"", name, Module.dw(group).Value);
-            Module.dy(group);
+            Console.WriteLine("  group \"{0}\": \"{1}\"", name, Module.Get(group).Value);
+            Module.Destroy(group);
         }
-        Module.ed(groups);
-        Module.ei(match);
-        Module.es(regex);
+        Module.Destroy(groups);
+        Module.Destroy(match);
+        Module.Destroy(regex);
 
         CMException* error = stackalloc CMException[1];
         try {
             new Regex(pattern + "(");
         } catch (ArgumentException e) {
-            Module.ch(error, e);
+            Module.Construct(error, e);
         }
-        Console.WriteLine("wrapped exception: {0}", Module.cj(error).GetType().Name);
-        Module.cl(error);
+        Console.WriteLine("wrapped exception: {0}", Module.Get(error).GetType().Name);
+        Module.Destroy(error);
     }
 }

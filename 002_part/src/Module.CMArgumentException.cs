@@ -1,7 +1,8 @@
 /*
  * Wraps a System.ArgumentException in the same single-handle layout as CMException. It follows the
  * same lifetime rules: the default constructor allocates a handle to null, copying allocates a
- * second handle through db, assignment retargets in place through dc, and freeing zeroes the slot.
+ * second handle through gcroot's Construct, assignment retargets in place through its Assign, and
+ * freeing zeroes the slot.
  * The readers cast the stored target back to ArgumentException.
  */
 using System;
@@ -10,7 +11,7 @@ using System.Runtime.InteropServices;
 unsafe partial class Module {
     // ++++ CMArgumentException
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMArgumentException* cm(CMArgumentException* i) {
+    public static unsafe CMArgumentException* Construct(CMArgumentException* i) {
         GCHandle h;
         h = GCHandle.Alloc(null);
         IntPtr p = (IntPtr)h;
@@ -18,16 +19,16 @@ unsafe partial class Module {
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMArgumentException* cm(CMArgumentException* i, CMArgumentException* r) {
-        db((gcroot*)i, (gcroot*)r);
+    public static unsafe CMArgumentException* Construct(CMArgumentException* i, CMArgumentException* r) {
+        Construct((gcroot*)i, (gcroot*)r);
         return i;
     }
-    public static CMArgumentException* cn(CMArgumentException* i, CMArgumentException* r) {
-        dc((gcroot*)i, (gcroot*)r);
+    public static CMArgumentException* Assign(CMArgumentException* i, CMArgumentException* r) {
+        Assign((gcroot*)i, (gcroot*)r);
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMArgumentException* cm(CMArgumentException* i, System.ArgumentException o) {
+    public static unsafe CMArgumentException* Construct(CMArgumentException* i, System.ArgumentException o) {
         GCHandle h;
         h = GCHandle.Alloc(o);
         IntPtr p = (IntPtr)h;
@@ -38,19 +39,19 @@ unsafe partial class Module {
     /// A cast of a null target succeeds and yields null, so a default-constructed wrapper reads
     /// back as null.
     /// </summary>
-    public static System.ArgumentException co(CMArgumentException* i) {
+    public static System.ArgumentException Get(CMArgumentException* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return (System.ArgumentException)h.Target;
     }
-    public static System.ArgumentException cp(CMArgumentException* i) {
+    public static System.ArgumentException Target(CMArgumentException* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return (System.ArgumentException)h.Target;
     }
-    public static CMArgumentException* cn(CMArgumentException* i, System.ArgumentException o) {
+    public static CMArgumentException* Assign(CMArgumentException* i, System.ArgumentException o) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
@@ -58,10 +59,10 @@ unsafe partial class Module {
         return i;
     }
     /// <summary>
-    /// Frees through cl, because both wrappers keep only the handle integer at offset 0.
+    /// Frees through Destroy, because both wrappers keep only the handle integer at offset 0.
     /// </summary>
-    public static void cq(CMArgumentException* i) {
-        cl((CMException*)i);
+    public static void Destroy(CMArgumentException* i) {
+        Destroy((CMException*)i);
     }
     // ~~~~ CMArgumentException
 }

@@ -1,8 +1,8 @@
 /*
  * Wraps a Capture, one piece of text a group captured, in the shared one-handle layout and reports
  * where that text sits in the searched string. Construction, copying and assignment go through the
- * CMObject helpers cc and cr. dn frees the handle and zeroes the slot; the group and match
- * wrappers reuse it because their layout is the same.
+ * CMObject forms of Construct and Assign. Destroy frees the handle and zeroes the slot; the group
+ * and match wrappers reuse it because their layout is the same.
  */
 using System;
 using System.Runtime.InteropServices;
@@ -11,51 +11,51 @@ using System.Text.RegularExpressions;
 unsafe partial class Module {
     // ++++ CMCapture
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMCapture* dj(CMCapture* i) {
-        // With only i, cc allocates a handle to null, so dk can later retarget it without
-        // allocating.
-        cc((CMObject*)i);
+    public static unsafe CMCapture* Construct(CMCapture* i) {
+        // With only i, Construct allocates a handle to null, so Assign can later retarget it
+        // without allocating.
+        Construct((CMObject*)i);
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMCapture* dj(CMCapture* i, CMCapture* o) {
+    public static unsafe CMCapture* Construct(CMCapture* i, CMCapture* o) {
         // Copying allocates a second handle to the same Capture, and each wrapper frees its own
         // handle.
-        cc((CMObject*)i, (CMObject*)o);
+        Construct((CMObject*)i, (CMObject*)o);
         return i;
     }
-    public static unsafe CMCapture* dk(CMCapture* i, CMCapture* o) {
-        cr((CMObject*)i, (CMObject*)o);
+    public static unsafe CMCapture* Assign(CMCapture* i, CMCapture* o) {
+        Assign((CMObject*)i, (CMObject*)o);
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMCapture* dj(CMCapture* i, System.Text.RegularExpressions.Capture o) {
+    public static unsafe CMCapture* Construct(CMCapture* i, System.Text.RegularExpressions.Capture o) {
         GCHandle h;
         h = GCHandle.Alloc(o);
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;
     }
-    public static System.Text.RegularExpressions.Capture dl(CMCapture* i) {
+    public static System.Text.RegularExpressions.Capture Get(CMCapture* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return (System.Text.RegularExpressions.Capture)h.Target;
     }
-    public static System.Text.RegularExpressions.Capture dm(CMCapture* i) {
+    public static System.Text.RegularExpressions.Capture Target(CMCapture* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return (System.Text.RegularExpressions.Capture)h.Target;
     }
-    public static unsafe CMCapture* dk(CMCapture* i, System.Text.RegularExpressions.Capture o) {
+    public static unsafe CMCapture* Assign(CMCapture* i, System.Text.RegularExpressions.Capture o) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         h.Target = o;
         return i;
     }
-    public static void dn(CMCapture* i) {
+    public static void Destroy(CMCapture* i) {
         GCHandle h;
         IntPtr p;
         p = new IntPtr(*(int*)i);
@@ -65,15 +65,15 @@ unsafe partial class Module {
     }
     /// <summary>
     /// Index is the zero-based position of the capture in the input. For b+ matched against abbc,
-    /// ev returns 1 and ew returns 2.
+    /// Index returns 1 and Length returns 2.
     /// </summary>
-    public static unsafe int ev(CMCapture* i) {
+    public static unsafe int Index(CMCapture* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return ((System.Text.RegularExpressions.Capture)h.Target).Index;
     }
-    public static unsafe int ew(CMCapture* i) {
+    public static unsafe int Length(CMCapture* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;

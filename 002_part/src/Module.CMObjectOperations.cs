@@ -1,9 +1,9 @@
 /*
  * Supplies the generic construct, copy, assign and compare operations that every typed wrapper
  * reaches through a pointer cast, since all of them keep one GCHandle integer at offset 0. Copying
- * (db) allocates a fresh handle to the source's target, so the two wrappers are freed
- * independently. Assigning (dc) only changes the target of the handle the destination already
- * owns, so the destination must have been constructed first.
+ * (gcroot's Construct) allocates a fresh handle to the source's target, so the two wrappers are
+ * freed independently. Assigning (its Assign) only changes the target of the handle the destination
+ * already owns, so the destination must have been constructed first.
  */
 using System;
 using System.Runtime.InteropServices;
@@ -11,7 +11,7 @@ using System.Runtime.InteropServices;
 unsafe partial class Module {
     // ++++ CMObject member operation
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMObject* cc(CMObject* i) {
+    public static unsafe CMObject* Construct(CMObject* i) {
         GCHandle h;
         h = GCHandle.Alloc(null);
         IntPtr p = (IntPtr)h;
@@ -19,12 +19,12 @@ unsafe partial class Module {
         return i;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe CMObject* cc(CMObject* i, CMObject* o) {
-        db((gcroot*)i, (gcroot*)o);
+    public static unsafe CMObject* Construct(CMObject* i, CMObject* o) {
+        Construct((gcroot*)i, (gcroot*)o);
         return i;
     }
-    public static CMObject* cr(CMObject* i, CMObject* r) {
-        dc((gcroot*)i, (gcroot*)r);
+    public static CMObject* Assign(CMObject* i, CMObject* r) {
+        Assign((gcroot*)i, (gcroot*)r);
         return i;
     }
     /// <summary>
@@ -32,7 +32,7 @@ unsafe partial class Module {
     /// target type's Equals defines.
     /// </summary>
     [System.Runtime.CompilerServices.SpecialName]
-    public static int cs(CMObject* i, CMObject* r) {
+    public static int Equal(CMObject* i, CMObject* r) {
         IntPtr q;
         q = new IntPtr(*(int*)r);
         GCHandle g = (GCHandle)q;
@@ -44,14 +44,14 @@ unsafe partial class Module {
     /// <summary>
     /// Returns 1 when the handle targets null, such as after default construction, and 0 otherwise.
     /// </summary>
-    public static int cv(CMObject* i) {
+    public static int IsNull(CMObject* i) {
         IntPtr p;
         p = new IntPtr(*(int*)i);
         GCHandle h = (GCHandle)p;
         return h.Target == null ? 1 : 0;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    public static gcroot* db(gcroot* i, gcroot* r) {
+    public static gcroot* Construct(gcroot* i, gcroot* r) {
         IntPtr q;
         q = new IntPtr(*(int*)r);
         GCHandle s = (GCHandle)q;
@@ -61,7 +61,7 @@ unsafe partial class Module {
         *(int*)i = p.ToInt32();
         return i;
     }
-    public static gcroot* dc(gcroot* i, gcroot* r) {
+    public static gcroot* Assign(gcroot* i, gcroot* r) {
         IntPtr q;
         q = new IntPtr(*(int*)r);
         GCHandle s = (GCHandle)q;

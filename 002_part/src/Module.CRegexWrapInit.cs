@@ -2,18 +2,18 @@ unsafe partial class Module {
     /// <summary>
     /// Returns i unchanged; nothing is copied from m.
     /// </summary>
-    public static CRegexWrapInit* di(CRegexWrapInit* i, CRegexWrapInit* m) {
+    public static CRegexWrapInit* Assign(CRegexWrapInit* i, CRegexWrapInit* m) {
         return i;
     }
     /// <summary>
-    /// Construction runs __crt_dll_initialize, and eu runs the matching __crt_dll_terminate.
+    /// Construction runs __crt_dll_initialize, and Destroy runs the matching __crt_dll_terminate.
     /// </summary>
     [System.Runtime.CompilerServices.SpecialName]
-    public static CRegexWrapInit* et(CRegexWrapInit* i) {
+    public static CRegexWrapInit* Construct(CRegexWrapInit* i) {
         __crt_dll_initialize();
         return i;
     }
-    public static void eu(CRegexWrapInit* i) {
+    public static void Destroy(CRegexWrapInit* i) {
         __crt_dll_terminate();
     }
 }

@@ -1,6 +1,6 @@
 /*
  * Declares the native CRT start-up and shut-down of a mixed DLL, which CRegexWrapInit's
- * construction (et) and destruction (eu) run.
+ * Construct and Destroy run.
  */
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;

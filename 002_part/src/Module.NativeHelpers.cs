@@ -12,7 +12,7 @@ using System.Security;
 partial class Module {
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.CStringT* ia(ATL.CStringT* p0, char* p1);
+    public static unsafe extern ATL.CStringT* Assign(ATL.CStringT* p0, char* p1);
 
     /// <summary>
     /// SpecialName marks this entry, like the others that carry it, as a special member, so tools
@@ -21,42 +21,42 @@ partial class Module {
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.CSimpleStringT* ib(ATL.CSimpleStringT* p0, ATL.IAtlStringMgr* p1);
+    public static unsafe extern ATL.CSimpleStringT* Construct(ATL.CSimpleStringT* p0, ATL.IAtlStringMgr* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern std.basic_string* ic(std.basic_string* p0, std.basic_string* p1);
+    public static unsafe extern std.basic_string* Construct(std.basic_string* p0, std.basic_string* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern exception* id(exception* p0);
+    public static unsafe extern exception* Construct(exception* p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern void ij(ATL.CStringT* p0);
+    public static unsafe extern void Destroy(ATL.CStringT* p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern exception* id(exception *p0, exception *p1);
+    public static unsafe extern exception* Construct(exception *p0, exception *p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern void ie(exception *p0);
+    public static unsafe extern void Destroy(exception *p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern void ig(std.basic_string* p0);
+    public static unsafe extern void Destroy(std.basic_string* p0);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern sbyte* ih(std.basic_string* p0);
+    public static unsafe extern sbyte* c_str(std.basic_string* p0);
 
     /// <summary>
-    /// delete frees a block given its start address; gg and gh call it only when a vector's
-    /// first-element word is nonzero.
+    /// delete frees a block given its start address; the vectors' _Tidy calls it only when a
+    /// vector's first-element word is nonzero.
     /// </summary>
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
@@ -75,7 +75,8 @@ partial class Module {
 
     /// <summary>
     /// memmove copies p2 bytes from p1 to p0 correctly even when the two ranges overlap, and
-    /// returns p0; ht and hz work out their results from that return value.
+    /// returns p0; the int forms of _Copy_backward_opt and _Uninit_move work out their results from
+    /// that return value.
     /// </summary>
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
@@ -83,19 +84,19 @@ partial class Module {
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.CStringT* ia(ATL.CStringT* p0, ATL.CStringT* p1);
+    public static unsafe extern ATL.CStringT* Assign(ATL.CStringT* p0, ATL.CStringT* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern ATL.CStringT* ik(ATL.CStringT* p0, ATL.CStringT* p1);
+    public static unsafe extern ATL.CStringT* Construct(ATL.CStringT* p0, ATL.CStringT* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SpecialName]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern std.basic_string* ic(std.basic_string* p0, sbyte* p1);
+    public static unsafe extern std.basic_string* Construct(std.basic_string* p0, sbyte* p1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static unsafe extern char* il(ATL.CSimpleStringT* p0);
+    public static unsafe extern char* GetString(ATL.CSimpleStringT* p0);
 }

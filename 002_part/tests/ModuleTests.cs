@@ -9,29 +9,29 @@ public unsafe class WrapperTests {
         CMObject* wrapped = stackalloc CMObject[1];
         CMObject* copy = stackalloc CMObject[1];
         CMObject* assigned = stackalloc CMObject[1];
-        Module.cc(wrapped, "text");
-        Module.cc(copy, wrapped);
-        Module.cc(assigned);
-        Assert.AreEqual(1, Module.cv(assigned));
+        Module.Construct(wrapped, "text");
+        Module.Construct(copy, wrapped);
+        Module.Construct(assigned);
+        Assert.AreEqual(1, Module.IsNull(assigned));
         int handle = *(int*)assigned;
-        Module.cr(assigned, wrapped);
+        Module.Assign(assigned, wrapped);
 
-        Assert.AreEqual("text", Module.cd(wrapped));
+        Assert.AreEqual("text", Module.Get(wrapped));
         Assert.AreNotEqual(*(int*)wrapped, *(int*)copy);
         Assert.AreEqual(handle, *(int*)assigned);
-        Assert.AreEqual(0, Module.cv(assigned));
-        Assert.AreEqual(1, Module.cs(copy, wrapped));
-        Assert.AreEqual(0, Module.cf(copy, wrapped));
+        Assert.AreEqual(0, Module.IsNull(assigned));
+        Assert.AreEqual(1, Module.Equal(copy, wrapped));
+        Assert.AreEqual(0, Module.NotEqual(copy, wrapped));
 
-        Module.cg(wrapped);
+        Module.Destroy(wrapped);
         Assert.AreEqual(0, *(int*)wrapped);
-        Assert.AreEqual("text", Module.ce(copy));
-        Module.cc(wrapped, "other");
-        Assert.AreEqual(0, Module.cs(copy, wrapped));
-        Assert.AreEqual(1, Module.cf(copy, wrapped));
-        Module.cg(wrapped);
-        Module.cg(copy);
-        Module.cg(assigned);
+        Assert.AreEqual("text", Module.Target(copy));
+        Module.Construct(wrapped, "other");
+        Assert.AreEqual(0, Module.Equal(copy, wrapped));
+        Assert.AreEqual(1, Module.NotEqual(copy, wrapped));
+        Module.Destroy(wrapped);
+        Module.Destroy(copy);
+        Module.Destroy(assigned);
     }
 
     [Test]
@@ -39,14 +39,14 @@ public unsafe class WrapperTests {
         var problem = new ArgumentException("bad pattern");
         CMException* error = stackalloc CMException[1];
         CMArgumentException* argument = stackalloc CMArgumentException[1];
-        Module.ch(error);
-        Assert.IsNull(Module.cj(error));
-        Module.ci(error, problem);
-        Assert.AreSame(problem, Module.ck(error));
-        Module.cm(argument, problem);
-        Assert.AreSame(problem, Module.co(argument));
-        Module.cl(error);
-        Module.cq(argument);
+        Module.Construct(error);
+        Assert.IsNull(Module.Get(error));
+        Module.Assign(error, problem);
+        Assert.AreSame(problem, Module.Target(error));
+        Module.Construct(argument, problem);
+        Assert.AreSame(problem, Module.Get(argument));
+        Module.Destroy(error);
+        Module.Destroy(argument);
         Assert.AreEqual(0, *(int*)argument);
     }
 }
@@ -60,16 +60,16 @@ public unsafe class RegexTests {
         fixed (char* pattern = "b+")
         fixed (char* upper = "B+")
         fixed (char* input = "abbc") {
-            Module.eo(regex, pattern);
-            Module.fr(ignoringCase, upper, (int)RegexOptions.IgnoreCase);
-            Assert.IsTrue(Module.fu(regex, input));
-            Assert.IsFalse(Module.fu(regex, input, 3));
-            Assert.IsTrue(Module.fu(ignoringCase, input));
-            Assert.IsTrue(Module.fu(input, pattern));
-            Assert.IsFalse(Module.fu(input, upper));
+            Module.Construct(regex, pattern);
+            Module.Construct(ignoringCase, upper, (int)RegexOptions.IgnoreCase);
+            Assert.IsTrue(Module.IsMatch(regex, input));
+            Assert.IsFalse(Module.IsMatch(regex, input, 3));
+            Assert.IsTrue(Module.IsMatch(ignoringCase, input));
+            Assert.IsTrue(Module.IsMatch(input, pattern));
+            Assert.IsFalse(Module.IsMatch(input, upper));
         }
-        Module.es(regex);
-        Module.es(ignoringCase);
+        Module.Destroy(regex);
+        Module.Destroy(ignoringCase);
     }
 
     [Test]
@@ -79,46 +79,46 @@ public unsafe class RegexTests {
         CMGroupCollection* groups = stackalloc CMGroupCollection[1];
         CMGroup* group = stackalloc CMGroup[1];
         CMCaptureCollection* captures = stackalloc CMCaptureCollection[1];
-        Module.ee(match, found);
-        Module.dz(groups, Module.eh(match).Groups);
-        Assert.AreEqual(3, Module.fe(groups));
-        Assert.AreEqual(1, Module.ff(groups));
+        Module.Construct(match, found);
+        Module.Construct(groups, Module.Target(match).Groups);
+        Assert.AreEqual(3, Module.Count(groups));
+        Assert.AreEqual(1, Module.IsReadOnly(groups));
 
-        Module.fh(groups, group, 1);
-        Assert.IsTrue(Module.fc(group));
-        Assert.AreEqual(6, Module.ev((CMCapture*)group));
-        Assert.AreEqual(2, Module.ew((CMCapture*)group));
-        Module.dy(group);
+        Module.Item(groups, group, 1);
+        Assert.IsTrue(Module.Success(group));
+        Assert.AreEqual(6, Module.Index((CMCapture*)group));
+        Assert.AreEqual(2, Module.Length((CMCapture*)group));
+        Module.Destroy(group);
 
         fixed (char* name = "word") {
-            Module.fh(groups, group, name);
+            Module.Item(groups, group, name);
         }
-        Module.dp(captures, Module.dx(group).Captures);
-        Assert.AreEqual(3, Module.ey(captures));
-        Assert.AreEqual(0, Module.fa(captures));
-        Module.dt(captures);
-        Module.dy(group);
+        Module.Construct(captures, Module.Target(group).Captures);
+        Assert.AreEqual(3, Module.Count(captures));
+        Assert.AreEqual(0, Module.IsSynchronized(captures));
+        Module.Destroy(captures);
+        Module.Destroy(group);
 
         fixed (char* unknown = "none") {
-            Module.fh(groups, group, unknown);
+            Module.Item(groups, group, unknown);
         }
-        Assert.IsFalse(Module.fc(group));
-        Module.dy(group);
-        Module.fh(groups, group, 7);
-        Assert.IsFalse(Module.fc(group));
-        Module.dy(group);
-        Module.ed(groups);
-        Module.ei(match);
+        Assert.IsFalse(Module.Success(group));
+        Module.Destroy(group);
+        Module.Item(groups, group, 7);
+        Assert.IsFalse(Module.Success(group));
+        Module.Destroy(group);
+        Module.Destroy(groups);
+        Module.Destroy(match);
     }
 
     [Test]
     public void MatchCollectionCountsEveryMatch() {
         CMMatchCollection* matches = stackalloc CMMatchCollection[1];
-        Module.ej(matches, Regex.Matches("a1b22c333", @"\d+"));
-        Assert.AreEqual(3, Module.fm(matches));
-        Assert.AreEqual(1, Module.fn(matches));
-        Assert.AreEqual(0, Module.fo(matches));
-        Module.en(matches);
+        Module.Construct(matches, Regex.Matches("a1b22c333", @"\d+"));
+        Assert.AreEqual(3, Module.Count(matches));
+        Assert.AreEqual(1, Module.IsReadOnly(matches));
+        Assert.AreEqual(0, Module.IsSynchronized(matches));
+        Module.Destroy(matches);
     }
 }
 
@@ -129,17 +129,17 @@ public unsafe class VectorHelperTests {
         int* vector = stackalloc int[4];
         vector[1] = 0x1000;
         vector[2] = 0x100C;
-        Assert.AreEqual(3u, Module.gt((std.vector<ATL.CStringT>*)vector));
-        Assert.AreEqual(3u, Module.gx((std.vector<int>*)vector));
+        Assert.AreEqual(3u, Module.size((std.vector<ATL.CStringT>*)vector));
+        Assert.AreEqual(3u, Module.size((std.vector<int>*)vector));
         vector[1] = 0;
-        Assert.AreEqual(0u, Module.gt((std.vector<ATL.CStringT>*)vector));
+        Assert.AreEqual(0u, Module.size((std.vector<ATL.CStringT>*)vector));
     }
 
     [Test]
     public void IntFillWritesEverySlotAndReturnsTheNextOne() {
         int* slots = stackalloc int[4];
         int value = 7;
-        Assert.AreEqual((long)(slots + 3), (long)Module.gz((std.vector<int>*)slots, slots, 3, &value));
+        Assert.AreEqual((long)(slots + 3), (long)Module._Ufill((std.vector<int>*)slots, slots, 3, &value));
         Assert.AreEqual(new[] { 7, 7, 7, 0 }, new[] { slots[0], slots[1], slots[2], slots[3] });
     }
 
@@ -148,8 +148,8 @@ public unsafe class VectorHelperTests {
         int* strings = stackalloc int[4];
         int* numbers = stackalloc int[4];
         strings[3] = numbers[3] = 0x2000;
-        Module.gg((std.vector<ATL.CStringT>*)strings);
-        Module.gh((std.vector<int>*)numbers);
+        Module._Tidy((std.vector<ATL.CStringT>*)strings);
+        Module._Tidy((std.vector<int>*)numbers);
         Assert.AreEqual(new[] { 0, 0, 0 }, new[] { strings[1], strings[2], strings[3] });
         Assert.AreEqual(new[] { 0, 0, 0 }, new[] { numbers[1], numbers[2], numbers[3] });
     }
