@@ -1,7 +1,7 @@
 /*
  * Wraps a CaptureCollection, the captures recorded for one group, in the shared one-handle layout
- * and reports its count and flags. The collection is cast to object before GCHandle.Alloc, and
- * readers cast it back explicitly, which yields null when the handle targets null. Lifetime
+ * and reports its count and flags. Readers cast the handle's target back to CaptureCollection,
+ * which yields null when the handle targets null. Lifetime
  * follows the other wrappers: Construct or copy to own a handle, Assign to retarget it, and call
  * Destroy exactly once to free it and zero the slot.
  */
@@ -28,7 +28,7 @@ unsafe partial class Module {
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMCaptureCollection* Construct(CMCaptureCollection* i, System.Text.RegularExpressions.CaptureCollection o) {
         GCHandle h;
-        h = GCHandle.Alloc((object)o);
+        h = GCHandle.Alloc(o);
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;

@@ -28,7 +28,7 @@ unsafe partial class Module {
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMGroupCollection* Construct(CMGroupCollection* i, System.Text.RegularExpressions.GroupCollection o) {
         GCHandle h;
-        h = GCHandle.Alloc((object)o);
+        h = GCHandle.Alloc(o);
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;

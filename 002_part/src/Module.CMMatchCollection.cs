@@ -27,7 +27,7 @@ unsafe partial class Module {
     [System.Runtime.CompilerServices.SpecialName]
     public static unsafe CMMatchCollection* Construct(CMMatchCollection* i, System.Text.RegularExpressions.MatchCollection o) {
         GCHandle h;
-        h = GCHandle.Alloc((object)o);
+        h = GCHandle.Alloc(o);
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;

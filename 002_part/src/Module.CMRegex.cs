@@ -68,7 +68,7 @@ unsafe partial class Module {
     [System.Runtime.CompilerServices.SpecialName]
     public static CMRegex* Construct(CMRegex* i, char* s) {
         GCHandle h;
-        h = GCHandle.Alloc((object)NewRegex(s));
+        h = GCHandle.Alloc(NewRegex(s));
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;
@@ -76,7 +76,7 @@ unsafe partial class Module {
     [System.Runtime.CompilerServices.SpecialName]
     public static CMRegex * Construct(CMRegex* i, char* s, int opt) {
         GCHandle h;
-        h = GCHandle.Alloc((object)NewRegex(s, opt));
+        h = GCHandle.Alloc(NewRegex(s, opt));
         IntPtr p = (IntPtr)h;
         *(int*)i = p.ToInt32();
         return i;
