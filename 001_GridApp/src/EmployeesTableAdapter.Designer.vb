@@ -222,12 +222,12 @@ Public Class EmployeesTableAdapter
 
     Private Sub InitConnection()
         Me.m_connection = New System.Data.OleDb.OleDbConnection
-        Dim configSettings As String = Nothing
+        Dim connectionString As String = Nothing
         Dim settingsType as System.Type = Nothing
         Dim resolver As System.ComponentModel.Design.ITypeResolutionService = Nothing
-        Dim pInfo as System.Reflection.PropertyInfo
-        Dim pInfo2 as System.Reflection.PropertyInfo
-        Dim o as Object
+        Dim connectionProperty as System.Reflection.PropertyInfo
+        Dim defaultInstanceProperty as System.Reflection.PropertyInfo
+        Dim defaultInstance as Object
         If Not Me.Site Is Nothing Then
             resolver = CType(Me.Site.GetService(GetType(System.ComponentModel.Design.ITypeResolutionService)), System.ComponentModel.Design.ITypeResolutionService)
         End If
@@ -237,12 +237,12 @@ Public Class EmployeesTableAdapter
             settingsType = System.Type.GetType("GridApp.MySettings")
         End If
         If Not settingsType Is Nothing Then
-            pInfo2 = settingsType.GetProperty("Value")
-            pInfo = settingsType.GetProperty("Connection3")
-            o=pInfo2.GetValue(Nothing, Nothing)
-            configSettings=pInfo.GetValue(o, Nothing).ToString()
+            defaultInstanceProperty = settingsType.GetProperty("Value")
+            connectionProperty = settingsType.GetProperty("Connection3")
+            defaultInstance=defaultInstanceProperty.GetValue(Nothing, Nothing)
+            connectionString=connectionProperty.GetValue(defaultInstance, Nothing).ToString()
         End If
-        Me.m_connection.ConnectionString = configSettings
+        Me.m_connection.ConnectionString = connectionString
     End Sub
 
     Private Sub InitCommandCollection()

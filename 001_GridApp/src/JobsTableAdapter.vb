@@ -294,9 +294,9 @@ Public Class JobsTableAdapter
             ' "Value" is read as a shared property with no target object to get the settings
             ' instance, and "Connection3" is then read from that instance.
             Dim defaultInstanceProperty As System.Reflection.PropertyInfo = myType.GetProperty("Value")
-            Dim mine As System.Reflection.PropertyInfo = myType.GetProperty("Connection3")
+            Dim connectionProperty As System.Reflection.PropertyInfo = myType.GetProperty("Connection3")
             Dim defaultInstance As Object = defaultInstanceProperty.GetValue(Nothing, Nothing)
-            conStr = mine.GetValue(defaultInstance, Nothing).ToString
+            conStr = connectionProperty.GetValue(defaultInstance, Nothing).ToString
         End If
         ' If the settings type was not found, conStr is still Nothing, so the connection has
         ' no connection string and opening it later throws.
