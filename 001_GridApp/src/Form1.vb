@@ -20,9 +20,8 @@ Public Class Form1
 
         ' Check the column clicked to determine if it is the one
         ' that needs to be sorted programmatically.
-        If e.ColumnIndex = 2 Then 'Position column
-            ' Index 2 is the title column, the third added to the grid. Its sort mode is
-            ' Programmatic, so the grid never sorts it by itself.
+        If e.ColumnIndex = DataGridViewComboBoxColumn1.Index Then 'Position column
+            ' The title column's sort mode is Programmatic, so the grid never sorts it by itself.
             EmployeesTableAdapter.SortByPosition(MyEmployeesDataSet.Employees)
         End If
 
